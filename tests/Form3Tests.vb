@@ -3,15 +3,11 @@
 ''' </summary>
 Public Class Form3Tests
 
-    Private Function Url(ByVal camera As Integer, ByVal size As String) As String
-        Return "http://localhost:" & Port & "/livefeed?oid=" & camera & "&size=" & size
-    End Function
-
     <Fact>
     Public Sub ButtonShowsFirstCameraAtTvisioSizeAndRefreshes()
         Settings(41, 42).tvisio = False
         Dim view As Global.ispyVisu.Form3 = Opened(Of Global.ispyVisu.Form3)(Main().Button1)
-        Assert.Equal(Url(41, "320x240"), view.PictureBox1.ImageLocation)
+        Assert.Equal(Url(41, 320, 240), view.PictureBox1.ImageLocation)
         Assert.Equal(New Size(320, 240), view.Size)
         Assert.True(Until(Function() view.PictureBox2.Image IsNot Nothing))
         Assert.Equal(New Size(320, 240), view.PictureBox2.Image.Size)
@@ -25,23 +21,23 @@ Public Class Form3Tests
         Settings(51, 52, 53)
         Dim view As Global.ispyVisu.Form3 = Opened(Of Global.ispyVisu.Form3)(Main().Button1)
         Click(view.PictureBox2, 1, "alt")
-        Assert.Equal(Url(51, "1024x768"), view.PictureBox1.ImageLocation)
+        Assert.Equal(Url(51, 1024, 768), view.PictureBox1.ImageLocation)
         Assert.Equal((Screen.GetWorkingArea(view).Width - 1024) \ 2, view.Left)
         Click(view.PictureBox2, 1, "alt")
-        Assert.Equal(Url(51, "640x480"), view.PictureBox1.ImageLocation)
+        Assert.Equal(Url(51, 640, 480), view.PictureBox1.ImageLocation)
         Assert.Equal(640, view.Width)
         Click(view.PictureBox2, 1, "ctrl")
-        Assert.Equal(Url(53, "640x480"), view.PictureBox1.ImageLocation)
+        Assert.Equal(Url(53, 640, 480), view.PictureBox1.ImageLocation)
         Click(view.PictureBox2, 3, "ctrl")
-        Assert.Equal(Url(51, "640x480"), view.PictureBox1.ImageLocation)
+        Assert.Equal(Url(51, 640, 480), view.PictureBox1.ImageLocation)
         Click(view.PictureBox2, 3, "ctrl")
-        Assert.Equal(Url(52, "640x480"), view.PictureBox1.ImageLocation)
+        Assert.Equal(Url(52, 640, 480), view.PictureBox1.ImageLocation)
         view.Close()
         ' with one camera nothing changes
         Settings(61)
         view = Opened(Of Global.ispyVisu.Form3)(Main().Button1)
         Click(view.PictureBox2, 3, "ctrl")
-        Assert.Equal(Url(61, "640x480"), view.PictureBox1.ImageLocation)
+        Assert.Equal(Url(61, 640, 480), view.PictureBox1.ImageLocation)
         view.Close()
     End Sub
 

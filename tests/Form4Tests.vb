@@ -8,10 +8,6 @@ Public Class Form4Tests
         Return Opened(Of Global.ispyVisu.Form4)(Main().Button2)
     End Function
 
-    Private Function Url(ByVal camera As Integer, ByVal width As Integer) As String
-        Return "http://localhost:" & Port & "/livefeed?oid=" & camera & "&size=" & width & "x" & CInt(width * 3 / 4)
-    End Function
-
     <Fact>
     Public Sub OneCellPerCameraAtCellWidth()
         For Each cameras As Integer() In {New Integer() {11, 12}, New Integer() {11, 12, 13, 14, 15}}
@@ -21,7 +17,7 @@ Public Class Form4Tests
             Assert.Equal(columns, g.nbcol)
             Assert.Equal(2, g.nbrow)
             For k As Integer = 0 To cameras.Length - 1
-                Assert.Equal(Url(cameras(k), cell), g.picCam(k).ImageLocation)
+                Assert.Equal(Url(cameras(k), cell, CInt(cell * 3 / 4)), g.picCam(k).ImageLocation)
                 Assert.Equal(New Point((k Mod columns) * cell, (k \ columns) * g.Icam(k).Height), g.Icam(k).Location)
                 Assert.NotNull(g.Icam(k).Image)
                 Assert.True(g.TIM(k).Enabled)
@@ -56,7 +52,7 @@ Public Class Form4Tests
         Assert.False(g.PicZOOM.Visible)
         Click(g.CAM2, 1, clicks:=2)
         Assert.True(g.PicZOOM.Visible)
-        Assert.Equal(Url(22, g.Width), g.PictureBox10.ImageLocation)
+        Assert.Equal(Url(22, g.Width, CInt(g.Width * 3 / 4)), g.PictureBox10.ImageLocation)
         Assert.True(g.TimZOOM.Enabled)
         Assert.False(g.TIM(0).Enabled Or g.TIM(1).Enabled Or g.TIM(2).Enabled)
         Assert.True(Until(Function() g.PicZOOM.Image IsNot Nothing))

@@ -40,6 +40,13 @@ Module Ui
     End Function
 
     ''' <summary>
+    ''' The feed URL that the forms build for a camera at a size, with no auth key.
+    ''' </summary>
+    Public Function Url(ByVal camera As Integer, ByVal width As Integer, ByVal height As Integer) As String
+        Return "http://localhost:" & Port & "/livefeed?oid=" & camera & "&size=" & width & "x" & height
+    End Function
+
+    ''' <summary>
     ''' Clicks a button of the shown main window and returns the window it opened.
     ''' </summary>
     Public Function Opened(Of T As Form)(ByVal button As Button) As T
