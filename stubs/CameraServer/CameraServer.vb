@@ -16,7 +16,7 @@ Public Module CameraServer
     End Sub
 
     ''' <summary>
-    ''' Answers requests one after the other, for ever.
+    ''' Answers requests one after the other, for ever, even when a viewer hangs up.
     ''' </summary>
     Public Sub Serve(ByVal port As Integer, ByVal key As String)
         Dim listener As New Net.HttpListener()
@@ -29,20 +29,24 @@ Public Module CameraServer
             Dim query = context.Request.QueryString
             Dim size As String() = (If(query("size"), "")).Split("x"c)
             Dim width, height As Integer
-            If context.Request.Url.AbsolutePath <> "/livefeed" Then
-                context.Response.StatusCode = 404
-            ElseIf If(query("auth"), "") <> key Then
-                context.Response.StatusCode = 403
-            ElseIf size.Length <> 2 OrElse Not Integer.TryParse(size(0), width) OrElse Not Integer.TryParse(size(1), height) OrElse width < 1 OrElse height < 1 Then
-                context.Response.StatusCode = 400
-            Else
-                frame += 1
-                Dim jpeg As Byte() = DrawFrame(query("oid"), frame, width, height)
-                context.Response.ContentType = "image/jpeg"
-                context.Response.ContentLength64 = jpeg.Length
-                context.Response.OutputStream.Write(jpeg, 0, jpeg.Length)
-            End If
-            context.Response.Close()
+            Try
+                If context.Request.Url.AbsolutePath <> "/livefeed" Then
+                    context.Response.StatusCode = 404
+                ElseIf If(query("auth"), "") <> key Then
+                    context.Response.StatusCode = 403
+                ElseIf size.Length <> 2 OrElse Not Integer.TryParse(size(0), width) OrElse Not Integer.TryParse(size(1), height) OrElse width < 1 OrElse height < 1 Then
+                    context.Response.StatusCode = 400
+                Else
+                    frame += 1
+                    Dim jpeg As Byte() = DrawFrame(query("oid"), frame, width, height)
+                    context.Response.ContentType = "image/jpeg"
+                    context.Response.ContentLength64 = jpeg.Length
+                    context.Response.OutputStream.Write(jpeg, 0, jpeg.Length)
+                End If
+                context.Response.Close()
+            Catch ex As Exception
+                ' the viewer hung up before its frame was sent
+            End Try
         Loop
     End Sub
 
