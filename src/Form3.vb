@@ -5,22 +5,26 @@ Public Class Form3
 
     Public actucam As Integer
     Public pause As Boolean
+    Dim chargement As Boolean
 
     'chargement minimum du buffer image
     Private Sub PictureBox1_LoadCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles PictureBox1.LoadCompleted
         ' PictureBox1 sits hidden under PictureBox2 as a load buffer, and the displayed image is
-        ' swapped only once a load completes.
-        Me.PictureBox2.Image = PictureBox1.Image
+        ' swapped only once a load completes, and not after a failed one.
+        chargement = False
+        If e.Error Is Nothing Then Me.PictureBox2.Image = PictureBox1.Image
 
     End Sub
 
     Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         ' Errors are swallowed, so a failed fetch leaves the previous frame showing and the timer
-        ' keeps ticking.
+        ' keeps ticking. The fetch runs in the background and LoadCompleted shows the frame, so a
+        ' slow server never freezes the window; no new fetch starts while one is running.
         Try
 
-            PictureBox1.Load()
-            Me.PictureBox2.Image = PictureBox1.Image
+            If chargement Then Exit Sub
+            PictureBox1.LoadAsync()
+            chargement = True
 
         Catch ex As Exception
         End Try
@@ -56,8 +60,7 @@ Public Class Form3
                     ' The server is asked for an image sized to the view, e.g. "&size=640x480", so
                     ' the URL must be rebuilt after every resize.
                     ST &= "&size=" & Me.PictureBox2.Width & "x" & Me.PictureBox2.Height
-                    PictureBox1.ImageLocation = ST
-                    PictureBox1.Load()
+                    PictureBox1.LoadAsync(ST)
                 Else
                     Me.PictureBox2.Width = 1024
                     Me.PictureBox2.Height = 768
@@ -68,8 +71,7 @@ Public Class Form3
                     Dim ST As String = "http://" & Form1.param.serveur & ":" & Form1.param.port & "/livefeed?oid=" & Form1.param.LCAM(actucam)
                     If Form1.param.auth.Length > 0 Then ST &= "&auth=" & Form1.param.auth
                     ST &= "&size=" & Me.PictureBox2.Width & "x" & Me.PictureBox2.Height
-                    PictureBox1.ImageLocation = ST
-                    PictureBox1.Load()
+                    PictureBox1.LoadAsync(ST)
                 End If
 
             ElseIf My.Computer.Keyboard.CtrlKeyDown Then
@@ -81,8 +83,7 @@ Public Class Form3
                         Dim ST As String = "http://" & Form1.param.serveur & ":" & Form1.param.port & "/livefeed?oid=" & Form1.param.LCAM(actucam)
                         If Form1.param.auth.Length > 0 Then ST &= "&auth=" & Form1.param.auth
                         ST &= "&size=" & Me.PictureBox2.Width & "x" & Me.PictureBox2.Height
-                        PictureBox1.ImageLocation = ST
-                        PictureBox1.Load()
+                        PictureBox1.LoadAsync(ST)
                     End If
                 ElseIf e.Button = Windows.Forms.MouseButtons.Left Then
                     If Form1.param.LCAM.Length > 1 Then
@@ -91,8 +92,7 @@ Public Class Form3
                         Dim ST As String = "http://" & Form1.param.serveur & ":" & Form1.param.port & "/livefeed?oid=" & Form1.param.LCAM(actucam)
                         If Form1.param.auth.Length > 0 Then ST &= "&auth=" & Form1.param.auth
                         ST &= "&size=" & Me.PictureBox2.Width & "x" & Me.PictureBox2.Height
-                        PictureBox1.ImageLocation = ST
-                        PictureBox1.Load()
+                        PictureBox1.LoadAsync(ST)
                     End If
 
                 End If

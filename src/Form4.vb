@@ -16,6 +16,8 @@ Public Class Form4
     Dim imageZOOM As Boolean
     Dim numZOOM As Integer
     Public pause As Boolean
+    Dim chargement(9) As Boolean
+    Dim chargementZOOM As Boolean
 
 
  
@@ -187,13 +189,25 @@ Public Class Form4
     End Sub
 
     ''' <summary>
-    ''' Timers run only for cameras that got a URL. A failed fetch is ignored and the timer keeps
-    ''' ticking, so the cell recovers once the server answers.
+    ''' A hidden box has loaded its frame in the background: the visible CAM box with the same
+    ''' index shows it, and after a failed load the cell keeps what it had.
+    ''' </summary>
+    Private Sub picCam_LoadCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles PictureBox1.LoadCompleted, PictureBox2.LoadCompleted, PictureBox3.LoadCompleted, PictureBox4.LoadCompleted, PictureBox5.LoadCompleted, PictureBox6.LoadCompleted, PictureBox7.LoadCompleted, PictureBox8.LoadCompleted, PictureBox9.LoadCompleted
+        Dim k As Integer = Array.IndexOf(picCam, sender)
+        chargement(k) = False
+        If e.Error Is Nothing Then Icam(k).Image = picCam(k).Image
+    End Sub
+
+    ''' <summary>
+    ''' Timers run only for cameras that got a URL. A fetch starts only when the last one has
+    ''' ended. A failed fetch is ignored and the timer keeps ticking, so the cell recovers once the
+    ''' server answers.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Try
-            PictureBox1.Load()
-            CAM1.Image = PictureBox1.Image
+            If chargement(0) Then Exit Sub
+            PictureBox1.LoadAsync()
+            chargement(0) = True
 
         Catch ex As Exception
         End Try
@@ -201,8 +215,9 @@ Public Class Form4
 
     Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         Try
-            PictureBox2.Load()
-            CAM2.Image = PictureBox2.Image
+            If chargement(1) Then Exit Sub
+            PictureBox2.LoadAsync()
+            chargement(1) = True
 
         Catch ex As Exception
         End Try
@@ -210,8 +225,9 @@ Public Class Form4
 
     Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
         Try
-            PictureBox3.Load()
-            CAM3.Image = PictureBox3.Image
+            If chargement(2) Then Exit Sub
+            PictureBox3.LoadAsync()
+            chargement(2) = True
 
         Catch ex As Exception
         End Try
@@ -219,8 +235,9 @@ Public Class Form4
 
     Private Sub Timer4_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer4.Tick
         Try
-            PictureBox4.Load()
-            CAM4.Image = PictureBox4.Image
+            If chargement(3) Then Exit Sub
+            PictureBox4.LoadAsync()
+            chargement(3) = True
 
         Catch ex As Exception
         End Try
@@ -228,8 +245,9 @@ Public Class Form4
 
     Private Sub Timer5_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer5.Tick
         Try
-            PictureBox5.Load()
-            CAM5.Image = PictureBox5.Image
+            If chargement(4) Then Exit Sub
+            PictureBox5.LoadAsync()
+            chargement(4) = True
 
         Catch ex As Exception
         End Try
@@ -237,8 +255,9 @@ Public Class Form4
 
     Private Sub Timer6_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer6.Tick
         Try
-            PictureBox6.Load()
-            CAM6.Image = PictureBox6.Image
+            If chargement(5) Then Exit Sub
+            PictureBox6.LoadAsync()
+            chargement(5) = True
 
         Catch ex As Exception
         End Try
@@ -246,8 +265,9 @@ Public Class Form4
 
     Private Sub Timer7_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer7.Tick
         Try
-            PictureBox7.Load()
-            CAM7.Image = PictureBox7.Image
+            If chargement(6) Then Exit Sub
+            PictureBox7.LoadAsync()
+            chargement(6) = True
 
         Catch ex As Exception
         End Try
@@ -255,8 +275,9 @@ Public Class Form4
 
     Private Sub Timer8_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer8.Tick
         Try
-            PictureBox8.Load()
-            CAM8.Image = PictureBox8.Image
+            If chargement(7) Then Exit Sub
+            PictureBox8.LoadAsync()
+            chargement(7) = True
 
         Catch ex As Exception
         End Try
@@ -264,8 +285,9 @@ Public Class Form4
 
     Private Sub Timer9_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer9.Tick
         Try
-            PictureBox9.Load()
-            CAM9.Image = PictureBox9.Image
+            If chargement(8) Then Exit Sub
+            PictureBox9.LoadAsync()
+            chargement(8) = True
 
         Catch ex As Exception
         End Try
@@ -351,8 +373,14 @@ Public Class Form4
             urlcam = urlcam & "&size=" & largeur & "x" & hauteur
 
             ' Nothing is fetched here. The zoomed feed appears at the first TimZOOM tick, one
-            ' refresh interval later.
-            PictureBox10.ImageLocation = urlcam
+            ' refresh interval later. The previous camera's frame is cleared so as not to show
+            ' meanwhile. Under Mono, setting the location starts a fetch, refused while the
+            ' previous zoom's fetch still runs; the location is kept and a tick fetches it.
+            Try
+                PictureBox10.ImageLocation = urlcam
+            Catch ex As Exception
+            End Try
+            PicZOOM.Image = Nothing
 
             ' Grid timers stop while zoomed, so only one feed is polled.
             For i = 0 To nbcam - 1
@@ -369,11 +397,17 @@ Public Class Form4
 
     Private Sub TimZOOM_Tick(sender As System.Object, e As System.EventArgs) Handles TimZOOM.Tick
         Try
-            PictureBox10.Load()
-            PicZOOM.Image = PictureBox10.Image
+            If chargementZOOM Then Exit Sub
+            PictureBox10.LoadAsync()
+            chargementZOOM = True
         Catch ex As Exception
 
         End Try
+    End Sub
+
+    Private Sub PictureBox10_LoadCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles PictureBox10.LoadCompleted
+        chargementZOOM = False
+        If e.Error Is Nothing Then PicZOOM.Image = PictureBox10.Image
     End Sub
 
     ''' <summary>

@@ -55,6 +55,20 @@ Public Class Form3Tests
         Assert.True(view.IsDisposed)
     End Sub
 
+    <Fact>
+    Public Sub SlowServerNeverFreezesTheWindow()
+        Dim param As Global.ispyVisu.Parametres = Settings(91)
+        param.port = SlowPort
+        ' a refresh slower than the server, so that a fetch that blocks lets the window go between
+        param.raffrai = 2500
+        Dim view As Global.ispyVisu.Form3 = Opened(Of Global.ispyVisu.Form3)(Main().Button1)
+        Assert.True(Until(Function() view.PictureBox2.Image IsNot Nothing))
+        Dim first As Image = view.PictureBox2.Image
+        Assert.InRange(Pump(3000), 0, 500)
+        Assert.NotSame(first, view.PictureBox2.Image)
+        view.Close()
+    End Sub
+
     ''' <summary>
     ''' The other tests check whole URLs with an empty key, so with none.
     ''' </summary>

@@ -19,7 +19,8 @@ Public Class Form4Tests
             For k As Integer = 0 To cameras.Length - 1
                 Assert.Equal(Url(cameras(k), cell, CInt(cell * 3 / 4)), g.picCam(k).ImageLocation)
                 Assert.Equal(New Point((k Mod columns) * cell, (k \ columns) * g.Icam(k).Height), g.Icam(k).Location)
-                Assert.NotNull(g.Icam(k).Image)
+                Dim shown As PictureBox = g.Icam(k)
+                Assert.True(Until(Function() shown.Image IsNot Nothing))
                 Assert.True(g.TIM(k).Enabled)
                 Assert.Equal(100, g.TIM(k).Interval)
             Next
@@ -84,6 +85,28 @@ Public Class Form4Tests
         Assert.True(g.TimZOOM.Enabled)
         Click(g.PicZOOM, 3)
         Assert.True(g.IsDisposed)
+    End Sub
+
+    ''' <summary>
+    ''' Then camera 2 is zoomed while the zoom view still waits for camera 1 from a server that has
+    ''' stopped answering.
+    ''' </summary>
+    <Fact>
+    Public Sub SlowServerNeverFreezesTheGridNorStopsAZoom()
+        Dim param As Global.ispyVisu.Parametres = Settings(1, 2)
+        param.port = SlowPort
+        ' a refresh slower than the server's two answers, so that fetches that block let it go
+        param.raffrai = 2500
+        Dim g As Global.ispyVisu.Form4 = Opened(Of Global.ispyVisu.Form4)(Main().Button2)
+        Assert.InRange(Pump(3000), 0, 500)
+        Assert.NotNull(g.CAM2.Image)
+        param.port = SilentPort
+        Click(g.CAM1, 1, clicks:=2)
+        Click(g.PicZOOM, 1, clicks:=2)
+        Click(g.CAM2, 1, clicks:=2)
+        Assert.True(g.PicZOOM.Visible)
+        Assert.Contains("oid=2&", g.PictureBox10.ImageLocation)
+        g.Close()
     End Sub
 
 End Class

@@ -8,15 +8,60 @@ Module Ui
 
     Public ReadOnly Port As Integer = StartServer()
 
-    Private Function StartServer() As Integer
+    ''' <summary>
+    ''' A second port where each frame of the stand-in comes one second late, as from a slow server.
+    ''' </summary>
+    Public ReadOnly SlowPort As Integer = StartSlowServer()
+
+    ''' <summary>
+    ''' A port that takes connections and never answers, as a server that hangs.
+    ''' </summary>
+    Private ReadOnly Silent As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+    Public ReadOnly SilentPort As Integer = Listen(Silent)
+
+    Private Function Listen(ByVal listener As Net.Sockets.TcpListener) As Integer
+        listener.Start()
+        Return CType(listener.LocalEndpoint, Net.IPEndPoint).Port
+    End Function
+
+    Private Function FreePort() As Integer
         Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        probe.Start()
-        Dim free As Integer = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
+        FreePort = Listen(probe)
         probe.Stop()
+    End Function
+
+    Private Function StartServer() As Integer
+        Dim free As Integer = FreePort()
         Dim server As New Threading.Thread(Sub() Global.ispyVisu.CameraServer.Serve(free, "")) With {.IsBackground = True}
         server.Start()
         Return free
     End Function
+
+    Private Function StartSlowServer() As Integer
+        Dim free As Integer = FreePort()
+        Dim listener As New Net.HttpListener()
+        listener.Prefixes.Add("http://localhost:" & free & "/")
+        listener.Start()
+        Dim relay As New Threading.Thread(Sub()
+                                              Do
+                                                  Dim context As Net.HttpListenerContext = listener.GetContext()
+                                                  Call New Threading.Thread(Sub() Late(context)).Start()
+                                              Loop
+                                          End Sub) With {.IsBackground = True}
+        relay.Start()
+        Return free
+    End Function
+
+    Private Sub Late(ByVal context As Net.HttpListenerContext)
+        Threading.Thread.Sleep(1000)
+        Try
+            Dim frame As Byte() = New Net.WebClient().DownloadData("http://localhost:" & Port & context.Request.RawUrl)
+            context.Response.OutputStream.Write(frame, 0, frame.Length)
+            context.Response.Close()
+        Catch ex As Exception
+            ' the viewer gave up this frame
+        End Try
+    End Sub
 
     ''' <summary>
     ''' The running main window, Form1's default instance.
@@ -59,13 +104,21 @@ Module Ui
         Return Application.OpenForms.OfType(Of T)().Except(before).Single()
     End Function
 
-    Public Sub Pump(ByVal ms As Integer)
+    ''' <summary>
+    ''' Handles the window messages for a while; returns the longest that one pass took, in
+    ''' milliseconds, that is how long the windows stayed frozen.
+    ''' </summary>
+    Public Function Pump(ByVal ms As Integer) As Long
+        Dim longest As Long = 0
         Dim fin As Date = Now.AddMilliseconds(ms)
         Do While Now < fin
+            Dim pass As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
             Application.DoEvents()
+            longest = Math.Max(longest, pass.ElapsedMilliseconds)
             Threading.Thread.Sleep(10)
         Loop
-    End Sub
+        Return longest
+    End Function
 
     ''' <summary>
     ''' Handles the window messages until the condition holds, for three seconds at most.
