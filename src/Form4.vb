@@ -106,7 +106,6 @@ Public Class Form4
         Dim screenRectangle As Rectangle = Screen.GetWorkingArea(Form1)
 
         finalHeight = screenRectangle.Height
-        screenRectangle = Screen.GetWorkingArea(Form1)
         finalWidth = screenRectangle.Width
 
 
@@ -143,7 +142,7 @@ Public Class Form4
                 ' Cells past the last camera get no URL and no timer, but they are still shown as
                 ' empty black frames.
                 If k < nbcam Then
-                    Dim urlcam
+                    Dim urlcam As String
 
 
                     urlcam = "http://" & Form1.param.serveur & ":" & Form1.param.port & "/livefeed?oid=" & Form1.param.LCAM(k)
@@ -359,7 +358,7 @@ Public Class Form4
             ' and Zoom mode scales it to fit.
             Dim hauteur As Integer = CInt(largeur / 1.3333333333)
 
-            Dim urlcam
+            Dim urlcam As String
             urlcam = "http://" & Form1.param.serveur & ":" & Form1.param.port & "/livefeed?oid=" & Form1.param.LCAM(ncam - 1)
 
             If Form1.param.auth.Length > 0 Then
@@ -480,7 +479,7 @@ Public Class Form4
     ''' <summary>
     ''' In the zoom view the middle button pauses the zoom timer instead of the grid timers.
     ''' </summary>
-    Private Sub PICZOOM_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles PicZOOM.MouseClick
+    Private Sub PicZOOM_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles PicZOOM.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then Me.Close()
         If e.Button = Windows.Forms.MouseButtons.Middle Then PauseZ()
 
