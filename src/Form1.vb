@@ -24,10 +24,10 @@ Public Class Form1
         End If
         visu.Width = visu.PictureBox2.Width
         visu.Height = visu.PictureBox2.Height
-        Dim ST As String = "http://" & param.serveur & ":" & param.port & "/livefeed?oid=" & param.LCAM(0)
-        If param.auth.Length > 0 Then ST &= "&auth=" & param.auth
-        ST &= "&size=" & visu.PictureBox2.Width & "x" & visu.PictureBox2.Height
-        visu.PictureBox1.ImageLocation = ST
+        Dim urlcam As String = "http://" & param.serveur & ":" & param.port & "/livefeed?oid=" & param.LCAM(0)
+        If param.auth.Length > 0 Then urlcam &= "&auth=" & param.auth
+        urlcam &= "&size=" & visu.PictureBox2.Width & "x" & visu.PictureBox2.Height
+        visu.PictureBox1.ImageLocation = urlcam
         visu.Timer1.Interval = param.raffrai
         visu.Timer1.Enabled = True
         visu.Show()

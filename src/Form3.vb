@@ -55,12 +55,12 @@ Public Class Form3
                     End If
                     centerForm()
                     centerlabel()
-                    Dim ST As String = "http://" & Form1.param.serveur & ":" & Form1.param.port & "/livefeed?oid=" & Form1.param.LCAM(actucam)
-                    If Form1.param.auth.Length > 0 Then ST &= "&auth=" & Form1.param.auth
+                    Dim urlcam As String = "http://" & Form1.param.serveur & ":" & Form1.param.port & "/livefeed?oid=" & Form1.param.LCAM(actucam)
+                    If Form1.param.auth.Length > 0 Then urlcam &= "&auth=" & Form1.param.auth
                     ' The server is asked for an image sized to the view, e.g. "&size=640x480", so
                     ' the URL must be rebuilt after every resize.
-                    ST &= "&size=" & Me.PictureBox2.Width & "x" & Me.PictureBox2.Height
-                    PictureBox1.LoadAsync(ST)
+                    urlcam &= "&size=" & Me.PictureBox2.Width & "x" & Me.PictureBox2.Height
+                    PictureBox1.LoadAsync(urlcam)
                 Else
                     Me.PictureBox2.Width = 1024
                     Me.PictureBox2.Height = 768
@@ -68,10 +68,10 @@ Public Class Form3
                     Me.Height = 768
                     centerForm()
                     centerlabel()
-                    Dim ST As String = "http://" & Form1.param.serveur & ":" & Form1.param.port & "/livefeed?oid=" & Form1.param.LCAM(actucam)
-                    If Form1.param.auth.Length > 0 Then ST &= "&auth=" & Form1.param.auth
-                    ST &= "&size=" & Me.PictureBox2.Width & "x" & Me.PictureBox2.Height
-                    PictureBox1.LoadAsync(ST)
+                    Dim urlcam As String = "http://" & Form1.param.serveur & ":" & Form1.param.port & "/livefeed?oid=" & Form1.param.LCAM(actucam)
+                    If Form1.param.auth.Length > 0 Then urlcam &= "&auth=" & Form1.param.auth
+                    urlcam &= "&size=" & Me.PictureBox2.Width & "x" & Me.PictureBox2.Height
+                    PictureBox1.LoadAsync(urlcam)
                 End If
 
             ElseIf My.Computer.Keyboard.CtrlKeyDown Then
@@ -80,19 +80,19 @@ Public Class Form3
                         ' Steps forward and wraps, so with 3 cameras index 2 goes back to 0; a
                         ' single camera is never switched.
                         If actucam + 1 = Form1.param.LCAM.Length Then actucam = 0 Else actucam += 1
-                        Dim ST As String = "http://" & Form1.param.serveur & ":" & Form1.param.port & "/livefeed?oid=" & Form1.param.LCAM(actucam)
-                        If Form1.param.auth.Length > 0 Then ST &= "&auth=" & Form1.param.auth
-                        ST &= "&size=" & Me.PictureBox2.Width & "x" & Me.PictureBox2.Height
-                        PictureBox1.LoadAsync(ST)
+                        Dim urlcam As String = "http://" & Form1.param.serveur & ":" & Form1.param.port & "/livefeed?oid=" & Form1.param.LCAM(actucam)
+                        If Form1.param.auth.Length > 0 Then urlcam &= "&auth=" & Form1.param.auth
+                        urlcam &= "&size=" & Me.PictureBox2.Width & "x" & Me.PictureBox2.Height
+                        PictureBox1.LoadAsync(urlcam)
                     End If
                 ElseIf e.Button = Windows.Forms.MouseButtons.Left Then
                     If Form1.param.LCAM.Length > 1 Then
                         ' Steps backward and wraps to the last camera.
                         If actucam - 1 < 0 Then actucam = Form1.param.LCAM.Length - 1 Else actucam -= 1
-                        Dim ST As String = "http://" & Form1.param.serveur & ":" & Form1.param.port & "/livefeed?oid=" & Form1.param.LCAM(actucam)
-                        If Form1.param.auth.Length > 0 Then ST &= "&auth=" & Form1.param.auth
-                        ST &= "&size=" & Me.PictureBox2.Width & "x" & Me.PictureBox2.Height
-                        PictureBox1.LoadAsync(ST)
+                        Dim urlcam As String = "http://" & Form1.param.serveur & ":" & Form1.param.port & "/livefeed?oid=" & Form1.param.LCAM(actucam)
+                        If Form1.param.auth.Length > 0 Then urlcam &= "&auth=" & Form1.param.auth
+                        urlcam &= "&size=" & Me.PictureBox2.Width & "x" & Me.PictureBox2.Height
+                        PictureBox1.LoadAsync(urlcam)
                     End If
 
                 End If
