@@ -1,5 +1,5 @@
 ''' <summary>
-''' The single view (jobs 2 to 5), opened as Form1's first button opens it.
+''' The single view, opened as Form1's first button opens it.
 ''' </summary>
 Public Class Form3Tests
 

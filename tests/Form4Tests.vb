@@ -1,5 +1,5 @@
 ''' <summary>
-''' The grid (jobs 6 to 8), opened as Form1's second button opens it.
+''' The grid, opened as Form1's second button opens it.
 ''' </summary>
 Public Class Form4Tests
 
